@@ -24,7 +24,7 @@ Public MustInherit Class PadTest
         Environment.CurrentDirectory = If(Folder, AppDomain.CurrentDomain.BaseDirectory)
         Pad = New FormMain
         Pad.Show()
-        Xdo(String.Format("mousemove {0} {1}", Pad.Left + 100, Pad.Top + 100))
+        Xdo(MoveTo(New Point(Pad.Left + 100, Pad.Top + 100)))
         Assert.True(PumpUntil(Function() Pad.Width > 32), "the pad did not stretch to its full size")
     End Sub
 
@@ -40,11 +40,19 @@ Public MustInherit Class PadTest
         Return Lines
     End Function
 
-    Protected Shared Sub Xdo(ByVal Arguments As String)
-        Using P As Process = Process.Start(New ProcessStartInfo("xdotool", Arguments) With {.UseShellExecute = False})
-            P.WaitForExit()
+    ''' <summary>Runs a command, pumping the form's messages until it ends; returns what it printed.</summary>
+    Protected Shared Function Run(ByVal Command As String, ByVal Arguments As String) As String
+        Dim Info As New ProcessStartInfo(Command, Arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using P As Process = Process.Start(Info)
+            Dim Output As Threading.Tasks.Task(Of String) = P.StandardOutput.ReadToEndAsync
+            PumpUntil(Function() P.HasExited, 30)
+            Return Output.Result
         End Using
-    End Sub
+    End Function
+
+    Protected Shared Function Xdo(ByVal Arguments As String) As String
+        Return Run("xdotool", Arguments)
+    End Function
 
     ''' <summary>Pumps messages until Done holds or the time is up; returns Done.</summary>
     Protected Shared Function PumpUntil(ByVal Done As Func(Of Boolean), Optional ByVal Seconds As Double = 5) As Boolean
@@ -61,26 +69,33 @@ Public MustInherit Class PadTest
         PumpUntil(Function() False, Seconds)
     End Sub
 
-    Protected Shared Sub MoveTo(ByVal P As Point)
-        Xdo(String.Format("mousemove {0} {1}", P.X, P.Y))
-        Pump(0.1)
-    End Sub
+    Protected Shared Function MoveTo(ByVal P As Point) As String
+        Return String.Format("mousemove {0} {1} sleep 0.1 ", P.X, P.Y)
+    End Function
 
     Protected Shared Function Center(ByVal C As Control) As Point
         Return C.PointToScreen(New Point(C.Width \ 2, C.Height \ 2))
     End Function
 
     Protected Shared Sub Click(ByVal C As Control, Optional ByVal MouseButton As Integer = 1)
-        MoveTo(Center(C))
-        Xdo("click " & MouseButton)
+        Xdo(MoveTo(Center(C)) & "click " & MouseButton)
         Pump(0.3)
     End Sub
 
     ''' <summary>Clicks an item of a menu that is open.</summary>
     Protected Shared Sub Click(ByVal Item As ToolStripItem)
         Dim R As Rectangle = Item.Bounds
-        MoveTo(Item.Owner.PointToScreen(New Point(R.X + R.Width \ 2, R.Y + R.Height \ 2)))
-        Xdo("click 1")
+        Xdo(MoveTo(Item.Owner.PointToScreen(New Point(R.X + R.Width \ 2, R.Y + R.Height \ 2))) & "click 1")
         Pump(0.3)
+    End Sub
+
+    ''' <summary>Drags with the left button in small steps; Keys are pressed before the drop.</summary>
+    Protected Shared Sub Drag(ByVal From As Control, ByVal Onto As Control, Optional ByVal Keys As String = "")
+        Dim A As Point = Center(From), B As Point = Center(Onto), Steps As String = MoveTo(A) & "mousedown 1 "
+        For I As Integer = 1 To 8
+            Steps &= MoveTo(New Point(A.X + (B.X - A.X) * I \ 8, A.Y + (B.Y - A.Y) * I \ 8))
+        Next
+        Xdo(Steps & Keys & " mouseup 1")
+        Pump(0.5)
     End Sub
 End Class

@@ -28,6 +28,15 @@ Public MustInherit Class PadTest
         Assert.True(PumpUntil(Function() Pad.Width > 32), "the pad did not stretch to its full size")
     End Sub
 
+    ''' <summary>Moves the pointer well away from the pad.</summary>
+    Protected Sub MoveAway()
+        Xdo(MoveTo(New Point(Pad.Left + 400, Pad.Top + 400)))
+    End Sub
+
+    Protected Shared Function NewFolder() As String
+        Return IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName)).FullName
+    End Function
+
     ''' <summary>Pad key 0 to 15 in sheet order, 16 for Enter.</summary>
     Protected Function Key(ByVal No As Integer) As Button
         Return If(No = 16, Pad.btnPadKey_Enter, CType(Pad.tlpPad.Controls("btnPadKey_" & No), Button))

@@ -16,7 +16,7 @@ Public Class PadTests
 
     <Fact>
     Public Sub SheetLinesWithoutOneTabGiveBlankKeysAndMissingSheetsHideTheirSwitch()
-        Dim Folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName)).FullName
+        Dim Folder As String = NewFolder()
         IO.File.WriteAllLines(IO.Path.Combine(Folder, "PadKey_Sheet0.txt"), {"a" & vbTab & "b" & vbTab & "c", "no tab", "1" & vbTab & "1"})
         IO.File.WriteAllLines(IO.Path.Combine(Folder, "PadKey_Sheet3.txt"), {"x" & vbTab & "x"})
         Start(Folder)
@@ -86,12 +86,12 @@ Public Class PadTests
         Dim Over As Point = New Point(Pad.Left + 8, Pad.Top + 8), Near As New Point(Pad.Left + 8, Pad.Top - 30)
         Xdo(MoveTo(Near))
         Assert.True(PumpUntil(Function() Pad.Width = 32))
-        Xdo(MoveTo(New Point(Pad.Left + 400, Pad.Top + 400)))
+        MoveAway()
         Assert.True(PumpUntil(Function() Pad.Width = 16))
         Xdo(MoveTo(Over))
         Assert.True(PumpUntil(Function() Pad.Width > 32))
         Click(Pad.picIcon, 3)
-        Xdo(MoveTo(New Point(Pad.Left + 400, Pad.Top + 400)))
+        MoveAway()
         Pump(0.6)
         Assert.True(Pad.Width > 32)
         Pad.ctxSystem.Close()
@@ -103,7 +103,7 @@ Public Class PadTests
         Start()
         Click(Pad.picIcon, 3)
         Click(Pad.tsmHand)
-        Xdo(MoveTo(New Point(Pad.Left + 400, Pad.Top + 400)))
+        MoveAway()
         Pump(0.6)
         Assert.True(Pad.Width > 32)
         Using Shot As New Bitmap(32, 32)
@@ -117,7 +117,7 @@ Public Class PadTests
         Click(Pad.picIcon)
         Assert.True(PumpUntil(Function() Pad.Width > 32))
         Click(Pad.picIcon)
-        Xdo(MoveTo(New Point(Pad.Left + 400, Pad.Top + 400)))
+        MoveAway()
         Assert.True(PumpUntil(Function() Pad.Width = 16))
     End Sub
 
@@ -157,7 +157,7 @@ Public Class PadTests
         AddHandler Pad.Resize, Sub() Result = Pad.Location
         Xdo(MoveTo(New Point(Pad.Left + 8, Pad.Top + 8)))
         Assert.True(PumpUntil(Function() Pad.Width > 32))
-        Xdo(MoveTo(New Point(Pad.Left + 400, Pad.Top + 400)))
+        MoveAway()
         Assert.True(PumpUntil(Function() Pad.Width = 16))
         Return Result
     End Function

@@ -54,7 +54,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub MissingSheet0EndsTheProgramAfterItsErrorBox()
-        Dim Empty As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName)).FullName
+        Dim Empty As String = NewFolder()
         Using Program As Process = Launch(Empty, "")
             Try
                 Assert.True(CloseErrorBox())

@@ -10,6 +10,12 @@ Public MustInherit Class PadTest
     Private ReadOnly SentText As New IO.StringWriter
     Private ReadOnly StdOut As IO.TextWriter = Console.Out
 
+    Shared Sub New()
+        ' Starts Mono's timer thread now: xunit's exit watchdog makes the first Timer, and Mono
+        ' aborts when that thread has to start while the runtime shuts down.
+        Threading.Tasks.Task.Delay(1).Wait()
+    End Sub
+
     Protected Sub New()
         Console.SetOut(SentText)
     End Sub
